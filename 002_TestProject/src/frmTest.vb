@@ -36,6 +36,15 @@ Public Class frmTest
         g.DrawString(txtDrawString.Text, fnt, Brushes.Aqua, 0, 0)
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim g As Graphics
+        Dim coords() As String
+        g = Taskbar.Drawing.Graphics(Taskbar.Drawing.tbHandles.Taskbar)
+        ' The text box holds x, y, width and height, separated by commas, e.g. 0,0,30,30.
+        coords = txtDrawRectangle.Text.Split(","c)
+        g.DrawRectangle(Pens.Aqua, CInt(coords(0)), CInt(coords(1)), CInt(coords(2)), CInt(coords(3)))
+    End Sub
+
     Private Sub cmdShowStartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowStartButton.Click
         General.Show(General.generalHandles.StartButton)
     End Sub
@@ -69,14 +78,14 @@ Public Class frmTest
     End Sub
 
     ''' <summary>
-    ''' This uses childHandles.Both, not the generalHandles.Both that cmdShowBoth uses.
+    ''' This uses childHandles.QuickLaunchAndActiveTray, not the generalHandles.Both that cmdShowBoth uses.
     ''' </summary>
     Private Sub cmdShowBoth2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowBoth2.Click
-        General.ShowChild(General.childHandles.Both)
+        General.ShowChild(General.childHandles.QuickLaunchAndActiveTray)
     End Sub
 
     Private Sub cmdHideBoth2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHideBoth2.Click
-        General.HideChild(General.childHandles.Both)
+        General.HideChild(General.childHandles.QuickLaunchAndActiveTray)
     End Sub
 
     Private Sub cmdShowTrayClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowTrayClock.Click
