@@ -14,24 +14,28 @@ Public Class TaskbarTests
     Const QuickLaunchColour = &HC08020, TasksColour = &H4060C0, TrayColour = &H802080, ClockColour = &HE0E0A0
     Shared ReadOnly AllColours As Integer() = {BarColour, StartColour, RebarColour, QuickLaunchColour, TasksColour, TrayColour, ClockColour}
 
-    ''' <summary>Starts the stand-in taskbar and waits until all its windows are shown.</summary>
-    Private Shared Function StartTaskbar() As Process
+    ''' <summary>
+    ''' Starts the stand-in taskbar, waits until all its windows are shown, runs the test on a shown
+    ''' frmTest, then ends the taskbar and waits until its windows are gone.
+    ''' </summary>
+    Private Shared Sub WithTaskbar(ByVal test As Action(Of frmTest))
         Dim info As New ProcessStartInfo(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "taskbar"))
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         Dim bar As Process = Process.Start(info)
-        Do
-        Loop Until bar.StandardOutput.ReadLine() = "shown Button"
-        Return bar
-    End Function
-
-    ''' <summary>Ends the stand-in taskbar and waits until its windows are gone.</summary>
-    Private Shared Sub StopTaskbar(ByVal bar As Process)
-        bar.Kill()
-        bar.WaitForExit()
-        Do While General.Width() <> 0
-            Threading.Thread.Sleep(10)
-        Loop
+        Try
+            Do
+            Loop Until bar.StandardOutput.ReadLine() = "shown Button"
+            Using form As frmTest = ShowForm()
+                test(form)
+            End Using
+        Finally
+            bar.Kill()
+            bar.WaitForExit()
+            Do While General.Width() <> 0
+                Threading.Thread.Sleep(10)
+            Loop
+        End Try
     End Sub
 
     Private Shared Function ShowForm() As frmTest
@@ -47,6 +51,15 @@ Public Class TaskbarTests
 
     Private Shared Sub Click(ByVal form As Form, ByVal name As String)
         CType(Find(form, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the hidden Drawing group, and hides the start button, which covers the taskbar's
+    ''' top-left corner.
+    ''' </summary>
+    Private Shared Sub ShowDrawing(ByVal form As Form)
+        Find(form, "grpDrawing").Visible = True
+        Click(form, "cmdHideStartButton")
     End Sub
 
     ''' <summary>The bottom band of the screen, where the stand-in taskbar stands.</summary>
@@ -68,17 +81,49 @@ Public Class TaskbarTests
         Return False
     End Function
 
+    ''' <summary>Asserts that each part's colour is on the screen unless the part is hidden.</summary>
+    Private Shared Sub AssertShown(ByVal hidden As Integer(), ByVal action As String)
+        Using shot As Bitmap = Band()
+            For Each colour As Integer In AllColours
+                Assert.True(Shown(shot, colour) = Not hidden.Contains(colour), action & " " & Hex(colour))
+            Next
+        End Using
+    End Sub
+
     Private Shared Function IsAqua(ByVal c As Color) As Boolean
         Return c.R < 100 AndAlso c.G > 150 AndAlso c.B > 150
     End Function
 
-    Private Shared Function HasAqua(ByVal shot As Bitmap, ByVal area As Rectangle) As Boolean
-        For y As Integer = area.Top To area.Bottom - 1
-            For x As Integer = area.Left To area.Right - 1
-                If IsAqua(shot.GetPixel(x, y)) Then Return True
+    Private Shared Function HasAqua(ByVal area As Rectangle) As Boolean
+        Using shot As Bitmap = Band()
+            For y As Integer = area.Top To area.Bottom - 1
+                For x As Integer = area.Left To area.Right - 1
+                    If IsAqua(shot.GetPixel(x, y)) Then Return True
+                Next
             Next
-        Next
+        End Using
         Return False
+    End Function
+
+    ''' <summary>Clicks a button that opens a message box, and gives back the box's text.</summary>
+    Private Shared Function MessageOf(ByVal form As Form, ByVal name As String) As String
+        Dim text As String = Nothing
+        Using closer As New Timer()
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms
+                                            If box IsNot form Then
+                                                text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                                                box.Close()
+                                                Exit For
+                                            End If
+                                        Next
+                                    End Sub
+            closer.Interval = 100
+            closer.Start()
+            Find(form, name).Visible = True
+            Click(form, name)
+        End Using
+        Return text
     End Function
 
     <Fact>
@@ -107,59 +152,33 @@ Public Class TaskbarTests
             New Object() {"cmdHideBoth2", "cmdShowBoth2", New Integer() {RebarColour, QuickLaunchColour, TasksColour}},
             New Object() {"cmdHideTrayClock", "cmdShowTrayClock", New Integer() {ClockColour}},
             New Object() {"cmdHideTray", "cmdShowTray", New Integer() {TrayColour, ClockColour}}}
-        Dim bar As Process = StartTaskbar()
-        Try
-            Using form As frmTest = ShowForm()
-                For Each pair As Object() In pairs
-                    Dim hidden As Integer() = CType(pair(2), Integer())
-                    Click(form, CStr(pair(0)))
-                    Using shot As Bitmap = Band()
-                        For Each colour As Integer In AllColours
-                            Assert.True(Shown(shot, colour) = Not hidden.Contains(colour), pair(0) & " " & Hex(colour))
+        WithTaskbar(Sub(form)
+                        For Each pair As Object() In pairs
+                            Click(form, CStr(pair(0)))
+                            AssertShown(CType(pair(2), Integer()), CStr(pair(0)))
+                            Click(form, CStr(pair(1)))
+                            AssertShown({}, CStr(pair(1)))
                         Next
-                    End Using
-                    Click(form, CStr(pair(1)))
-                    Using shot As Bitmap = Band()
-                        For Each colour As Integer In AllColours
-                            Assert.True(Shown(shot, colour), pair(1) & " " & Hex(colour))
-                        Next
-                    End Using
-                Next
-            End Using
-        Finally
-            StopTaskbar(bar)
-        End Try
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub ResetShowsEveryPart()
-        Dim bar As Process = StartTaskbar()
-        Try
-            Using form As frmTest = ShowForm()
-                For Each name As String In {"cmdHideTrayClock", "cmdHideTray", "cmdHideQuickLaunch", "cmdHideBoth2", "cmdHideStartButton", "cmdHideTaskbar"}
-                    Click(form, name)
-                Next
-                Click(form, "cmdReset")
-                Using shot As Bitmap = Band()
-                    For Each colour As Integer In AllColours
-                        Assert.True(Shown(shot, colour), Hex(colour))
-                    Next
-                End Using
-            End Using
-        Finally
-            StopTaskbar(bar)
-        End Try
+        WithTaskbar(Sub(form)
+                        For Each name As String In {"cmdHideTrayClock", "cmdHideTray", "cmdHideQuickLaunch", "cmdHideBoth2", "cmdHideStartButton", "cmdHideTaskbar"}
+                            Click(form, name)
+                        Next
+                        Click(form, "cmdReset")
+                        AssertShown({}, "cmdReset")
+                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub WidthAndHeightAreTheTaskbarsClientSize()
-        Dim bar As Process = StartTaskbar()
-        Try
-            Assert.Equal(Screen.PrimaryScreen.Bounds.Width, General.Width)
-            Assert.Equal(40, General.Height)
-        Finally
-            StopTaskbar(bar)
-        End Try
+    Public Sub WidthAndHeightShowTheTaskbarsClientSize()
+        WithTaskbar(Sub(form)
+                        Assert.Equal(Screen.PrimaryScreen.Bounds.Width.ToString, MessageOf(form, "cmdWidth"))
+                        Assert.Equal("40", MessageOf(form, "cmdHeight"))
+                    End Sub)
     End Sub
 
     <Fact>
@@ -174,71 +193,47 @@ Public Class TaskbarTests
 
     <Fact>
     Public Sub SuperbarStyleFillsTheTaskbarWithAGradient()
-        Dim bar As Process = StartTaskbar()
-        Try
-            Using form As frmTest = ShowForm()
-                Click(form, "cmdClearTaskBar")
-                Using shot As Bitmap = Band()
-                    ' The last column of the taskbar is covered by none of its parts.
-                    Dim x As Integer = shot.Width - 1
-                    Assert.True(shot.GetPixel(x, 0).B > 230 AndAlso shot.GetPixel(x, 0).R > 220, shot.GetPixel(x, 0).ToString)
-                    Assert.True(shot.GetPixel(x, 39).G < 20, shot.GetPixel(x, 39).ToString)
-                    For y As Integer = 1 To 39
-                        Assert.True(shot.GetPixel(x, y).G <= shot.GetPixel(x, y - 1).G, "row " & y)
-                    Next
-                    Assert.True(Shown(shot, QuickLaunchColour) AndAlso Shown(shot, ClockColour))
-                End Using
-            End Using
-        Finally
-            StopTaskbar(bar)
-        End Try
+        WithTaskbar(Sub(form)
+                        Click(form, "cmdClearTaskBar")
+                        Using shot As Bitmap = Band()
+                            ' The last column of the taskbar is covered by none of its parts.
+                            Dim x As Integer = shot.Width - 1
+                            Assert.True(shot.GetPixel(x, 0).B > 230 AndAlso shot.GetPixel(x, 0).R > 220, shot.GetPixel(x, 0).ToString)
+                            Assert.True(shot.GetPixel(x, 39).G < 20, shot.GetPixel(x, 39).ToString)
+                            For y As Integer = 1 To 39
+                                Assert.True(shot.GetPixel(x, y).G <= shot.GetPixel(x, y - 1).G, "row " & y)
+                            Next
+                            Assert.True(Shown(shot, QuickLaunchColour) AndAlso Shown(shot, ClockColour))
+                        End Using
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub DrawStringDrawsTheTextAtTheTopLeft()
-        Dim bar As Process = StartTaskbar()
-        Try
-            Using form As frmTest = ShowForm()
-                Find(form, "grpDrawing").Visible = True
-                ' The start button covers the taskbar's top-left corner.
-                Click(form, "cmdHideStartButton")
-                Find(form, "txtDrawString").Text = ""
-                Click(form, "cmdDrawString")
-                Using shot As Bitmap = Band()
-                    Assert.False(HasAqua(shot, New Rectangle(0, 0, 70, 20)))
-                End Using
-                Find(form, "txtDrawString").Text = "TestString"
-                Click(form, "cmdDrawString")
-                Using shot As Bitmap = Band()
-                    Assert.True(HasAqua(shot, New Rectangle(0, 0, 70, 20)))
-                    Assert.False(HasAqua(shot, New Rectangle(0, 20, 70, 20)))
-                End Using
-            End Using
-        Finally
-            StopTaskbar(bar)
-        End Try
+        WithTaskbar(Sub(form)
+                        ShowDrawing(form)
+                        Find(form, "txtDrawString").Text = ""
+                        Click(form, "cmdDrawString")
+                        Assert.False(HasAqua(New Rectangle(0, 0, 70, 20)))
+                        Find(form, "txtDrawString").Text = "TestString"
+                        Click(form, "cmdDrawString")
+                        Assert.True(HasAqua(New Rectangle(0, 0, 70, 20)))
+                        Assert.False(HasAqua(New Rectangle(0, 20, 70, 20)))
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub DrawRectangleDrawsTheRectangleOfTheTextBox()
-        Dim bar As Process = StartTaskbar()
-        Try
-            Using form As frmTest = ShowForm()
-                Find(form, "grpDrawing").Visible = True
-                Click(form, "cmdHideStartButton")
-                Find(form, "txtDrawRectangle").Text = "10,5,40,30"
-                Click(form, "Button1")
-                Using shot As Bitmap = Band()
-                    For Each corner As Point In {New Point(10, 5), New Point(50, 5), New Point(10, 35), New Point(50, 35)}
-                        Assert.True(IsAqua(shot.GetPixel(corner.X, corner.Y)), corner.ToString & shot.GetPixel(corner.X, corner.Y).ToString)
-                    Next
-                    Assert.False(HasAqua(shot, New Rectangle(12, 7, 36, 26)))
-                    Assert.False(HasAqua(shot, New Rectangle(0, 0, 8, 40)))
-                End Using
-            End Using
-        Finally
-            StopTaskbar(bar)
-        End Try
+        WithTaskbar(Sub(form)
+                        ShowDrawing(form)
+                        Find(form, "txtDrawRectangle").Text = "10,5,40,30"
+                        Click(form, "Button1")
+                        For Each corner As Point In {New Point(10, 5), New Point(50, 5), New Point(10, 35), New Point(50, 35)}
+                            Assert.True(HasAqua(New Rectangle(corner, New Size(1, 1))), corner.ToString)
+                        Next
+                        Assert.False(HasAqua(New Rectangle(12, 7, 36, 26)))
+                        Assert.False(HasAqua(New Rectangle(0, 0, 8, 40)))
+                    End Sub)
     End Sub
 
     <Fact>
@@ -252,20 +247,15 @@ Public Class TaskbarTests
             New Object() {Drawing.tbHandles.ActiveTray, TasksColour},
             New Object() {Drawing.tbHandles.QuickLaunchAndActiveTray, RebarColour}}
         For Each part As Object() In parts
-            Dim bar As Process = StartTaskbar()
-            Try
-                Using g As Graphics = CType(Taskbar.Drawing.Graphics(CType(part(0), Drawing.tbHandles)), Graphics)
-                    g.Clear(Color.Magenta)
-                End Using
-                Using shot As Bitmap = Band()
-                    Assert.True(Shown(shot, &HFF00FF), part(0).ToString)
-                    For Each colour As Integer In AllColours
-                        Assert.True(Shown(shot, colour) = (colour <> CInt(part(1))), part(0).ToString & " " & Hex(colour))
-                    Next
-                End Using
-            Finally
-                StopTaskbar(bar)
-            End Try
+            WithTaskbar(Sub(form)
+                            Using g As Graphics = CType(Taskbar.Drawing.Graphics(CType(part(0), Drawing.tbHandles)), Graphics)
+                                g.Clear(Color.Magenta)
+                            End Using
+                            AssertShown({CInt(part(1))}, part(0).ToString)
+                            Using shot As Bitmap = Band()
+                                Assert.True(Shown(shot, &HFF00FF), part(0).ToString)
+                            End Using
+                        End Sub)
         Next
     End Sub
 
