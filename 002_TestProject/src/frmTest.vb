@@ -34,6 +34,8 @@ Public Class frmTest
         ' The text is drawn at the top-left corner (0, 0) of the taskbar surface. An empty text
         ' box draws nothing.
         g.DrawString(txtDrawString.Text, fnt, Brushes.Aqua, 0, 0)
+        fnt.Dispose()
+        g.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -43,6 +45,7 @@ Public Class frmTest
         ' The text box holds x, y, width and height, separated by commas, e.g. 0,0,30,30.
         coords = txtDrawRectangle.Text.Split(","c)
         g.DrawRectangle(Pens.Aqua, CInt(coords(0)), CInt(coords(1)), CInt(coords(2)), CInt(coords(3)))
+        g.Dispose()
     End Sub
 
     Private Sub cmdShowStartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowStartButton.Click
@@ -122,6 +125,8 @@ Public Class frmTest
         ' the gradient is drawn.
         grph.Clear(Color.Black)
         grph.FillRectangle(gradientBrush, rect)
+        gradientBrush.Dispose()
+        grph.Dispose()
     End Sub
 
     Private Sub frmTest_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
