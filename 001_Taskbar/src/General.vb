@@ -110,13 +110,13 @@ Public Class General
                 UpdateWindow(ipTaskbar)
                 UpdateWindow(ipStart)
             Case generalHandles.TaskBar
-                Dim ipTaskBar2 As Integer = FindWindow("Shell_TrayWnd", Nothing)
-                ShowWindow(ipTaskBar2, 5)
-                UpdateWindow(ipTaskBar2)
+                Dim ipTaskbar As Integer = FindWindow("Shell_TrayWnd", Nothing)
+                ShowWindow(ipTaskbar, 5)
+                UpdateWindow(ipTaskbar)
             Case generalHandles.StartButton
-                Dim ipStart2 As Integer = FindWindow("Button", Nothing)
-                ShowWindow(ipStart2, 5)
-                UpdateWindow(ipStart2)
+                Dim ipStart As Integer = FindWindow("Button", Nothing)
+                ShowWindow(ipStart, 5)
+                UpdateWindow(ipStart)
         End Select
     End Sub
 
@@ -138,13 +138,13 @@ Public Class General
                 UpdateWindow(ipTaskbar)
                 UpdateWindow(ipStart)
             Case generalHandles.TaskBar
-                Dim ipTaskBar2 As Integer = FindWindow("Shell_TrayWnd", Nothing)
-                ShowWindow(ipTaskBar2, 0)
-                UpdateWindow(ipTaskBar2)
+                Dim ipTaskbar As Integer = FindWindow("Shell_TrayWnd", Nothing)
+                ShowWindow(ipTaskbar, 0)
+                UpdateWindow(ipTaskbar)
             Case generalHandles.StartButton
-                Dim ipStart2 As Integer = FindWindow("Button", Nothing)
-                ShowWindow(ipStart2, 0)
-                UpdateWindow(ipStart2)
+                Dim ipStart As Integer = FindWindow("Button", Nothing)
+                ShowWindow(ipStart, 0)
+                UpdateWindow(ipStart)
         End Select
 
     End Sub
@@ -223,30 +223,30 @@ Public Class General
     ''' found, the RECT stays zeroed and 0 is returned.
     ''' </summary>
     Public Shared Function Width() As Integer
-        Dim TaskBarWidth As RECT
+        Dim TaskBarRect As RECT
         Dim ipTaskbar As Integer
         ipTaskbar = FindWindow("Shell_TrayWnd", Nothing)
-        GetClientRect(ipTaskbar, TaskBarWidth)
-        Width = TaskBarWidth.Right
+        GetClientRect(ipTaskbar, TaskBarRect)
+        Width = TaskBarRect.Right
     End Function
 
     ''' <summary>
     ''' Same as Width, with Bottom giving the client height.
     ''' </summary>
     Public Shared Function Height() As Integer
-        Dim TaskBarHeight As RECT
+        Dim TaskBarRect As RECT
         Dim ipTaskbar As Integer
         ipTaskbar = FindWindow("Shell_TrayWnd", Nothing)
-        GetClientRect(ipTaskbar, TaskBarHeight)
-        Height = TaskBarHeight.Bottom
+        GetClientRect(ipTaskbar, TaskBarRect)
+        Height = TaskBarRect.Bottom
     End Function
 
     ''' <summary>
     ''' Every part is hidden and then shown, so each ends visible whatever state it started in.
     ''' </summary>
     Public Shared Sub Reset()
-        ' Children are shown after their parents' own hide and show, because a shown parent does
-        ' not reshow a child that was hidden on its own.
+        ' Each child is shown on its own as well as its parent, because a shown parent does not
+        ' reshow a child that was hidden on its own.
         HideChild(childHandles.Tray)
         HideChild(childHandles.TrayClock)
         HideChild(childHandles.QuickLaunch)
