@@ -149,7 +149,7 @@ Public Class TaskbarTests
             New Object() {"cmdHideBoth", "cmdShowBoth", AllColours},
             New Object() {"cmdHideQuickLaunch", "cmdShowQuickLaunch", New Integer() {QuickLaunchColour}},
             New Object() {"cmdHideActiveTray", "cmdShowActiveTray", New Integer() {TasksColour}},
-            New Object() {"cmdHideBoth2", "cmdShowBoth2", New Integer() {RebarColour, QuickLaunchColour, TasksColour}},
+            New Object() {"cmdHideQuickLaunchAndActiveTray", "cmdShowQuickLaunchAndActiveTray", New Integer() {RebarColour, QuickLaunchColour, TasksColour}},
             New Object() {"cmdHideTrayClock", "cmdShowTrayClock", New Integer() {ClockColour}},
             New Object() {"cmdHideTray", "cmdShowTray", New Integer() {TrayColour, ClockColour}}}
         WithTaskbar(Sub(form)
@@ -165,7 +165,7 @@ Public Class TaskbarTests
     <Fact>
     Public Sub ResetShowsEveryPart()
         WithTaskbar(Sub(form)
-                        For Each name As String In {"cmdHideTrayClock", "cmdHideTray", "cmdHideQuickLaunch", "cmdHideBoth2", "cmdHideStartButton", "cmdHideTaskbar"}
+                        For Each name As String In {"cmdHideTrayClock", "cmdHideTray", "cmdHideQuickLaunch", "cmdHideQuickLaunchAndActiveTray", "cmdHideStartButton", "cmdHideTaskbar"}
                             Click(form, name)
                         Next
                         Click(form, "cmdReset")
@@ -227,7 +227,7 @@ Public Class TaskbarTests
         WithTaskbar(Sub(form)
                         ShowDrawing(form)
                         Find(form, "txtDrawRectangle").Text = "10,5,40,30"
-                        Click(form, "Button1")
+                        Click(form, "cmdDrawRectangle")
                         For Each corner As Point In {New Point(10, 5), New Point(50, 5), New Point(10, 35), New Point(50, 35)}
                             Assert.True(HasAqua(New Rectangle(corner, New Size(1, 1))), corner.ToString)
                         Next

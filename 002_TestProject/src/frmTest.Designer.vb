@@ -31,8 +31,8 @@ Partial Class frmTest
         Me.cmdShowTray = New System.Windows.Forms.Button()
         Me.cmdHideTrayClock = New System.Windows.Forms.Button()
         Me.cmdShowTrayClock = New System.Windows.Forms.Button()
-        Me.cmdHideBoth2 = New System.Windows.Forms.Button()
-        Me.cmdShowBoth2 = New System.Windows.Forms.Button()
+        Me.cmdHideQuickLaunchAndActiveTray = New System.Windows.Forms.Button()
+        Me.cmdShowQuickLaunchAndActiveTray = New System.Windows.Forms.Button()
         Me.cmdHideActiveTray = New System.Windows.Forms.Button()
         Me.cmdShowActiveTray = New System.Windows.Forms.Button()
         Me.cmdHideQuickLaunch = New System.Windows.Forms.Button()
@@ -49,7 +49,7 @@ Partial Class frmTest
         Me.Label4 = New System.Windows.Forms.Label()
         Me.lblDrawingRectangle = New System.Windows.Forms.Label()
         Me.txtDrawRectangle = New System.Windows.Forms.TextBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.cmdDrawRectangle = New System.Windows.Forms.Button()
         Me.lblDrawingPosition = New System.Windows.Forms.Label()
         Me.txtDrawString = New System.Windows.Forms.TextBox()
         Me.cmdDrawString = New System.Windows.Forms.Button()
@@ -70,8 +70,8 @@ Partial Class frmTest
         Me.grpGeneral.Controls.Add(Me.cmdShowTray)
         Me.grpGeneral.Controls.Add(Me.cmdHideTrayClock)
         Me.grpGeneral.Controls.Add(Me.cmdShowTrayClock)
-        Me.grpGeneral.Controls.Add(Me.cmdHideBoth2)
-        Me.grpGeneral.Controls.Add(Me.cmdShowBoth2)
+        Me.grpGeneral.Controls.Add(Me.cmdHideQuickLaunchAndActiveTray)
+        Me.grpGeneral.Controls.Add(Me.cmdShowQuickLaunchAndActiveTray)
         Me.grpGeneral.Controls.Add(Me.cmdHideActiveTray)
         Me.grpGeneral.Controls.Add(Me.cmdShowActiveTray)
         Me.grpGeneral.Controls.Add(Me.cmdHideQuickLaunch)
@@ -154,23 +154,23 @@ Partial Class frmTest
         Me.cmdShowTrayClock.Text = "Показать часы"
         Me.cmdShowTrayClock.UseVisualStyleBackColor = True
         '
-        'cmdHideBoth2
+        'cmdHideQuickLaunchAndActiveTray
         '
-        Me.cmdHideBoth2.Location = New System.Drawing.Point(402, 129)
-        Me.cmdHideBoth2.Name = "cmdHideBoth2"
-        Me.cmdHideBoth2.Size = New System.Drawing.Size(141, 23)
-        Me.cmdHideBoth2.TabIndex = 14
-        Me.cmdHideBoth2.Text = "Скрыть все"
-        Me.cmdHideBoth2.UseVisualStyleBackColor = True
+        Me.cmdHideQuickLaunchAndActiveTray.Location = New System.Drawing.Point(402, 129)
+        Me.cmdHideQuickLaunchAndActiveTray.Name = "cmdHideQuickLaunchAndActiveTray"
+        Me.cmdHideQuickLaunchAndActiveTray.Size = New System.Drawing.Size(141, 23)
+        Me.cmdHideQuickLaunchAndActiveTray.TabIndex = 14
+        Me.cmdHideQuickLaunchAndActiveTray.Text = "Скрыть все"
+        Me.cmdHideQuickLaunchAndActiveTray.UseVisualStyleBackColor = True
         '
-        'cmdShowBoth2
+        'cmdShowQuickLaunchAndActiveTray
         '
-        Me.cmdShowBoth2.Location = New System.Drawing.Point(402, 100)
-        Me.cmdShowBoth2.Name = "cmdShowBoth2"
-        Me.cmdShowBoth2.Size = New System.Drawing.Size(141, 23)
-        Me.cmdShowBoth2.TabIndex = 13
-        Me.cmdShowBoth2.Text = "Отображать все"
-        Me.cmdShowBoth2.UseVisualStyleBackColor = True
+        Me.cmdShowQuickLaunchAndActiveTray.Location = New System.Drawing.Point(402, 100)
+        Me.cmdShowQuickLaunchAndActiveTray.Name = "cmdShowQuickLaunchAndActiveTray"
+        Me.cmdShowQuickLaunchAndActiveTray.Size = New System.Drawing.Size(141, 23)
+        Me.cmdShowQuickLaunchAndActiveTray.TabIndex = 13
+        Me.cmdShowQuickLaunchAndActiveTray.Text = "Отображать все"
+        Me.cmdShowQuickLaunchAndActiveTray.UseVisualStyleBackColor = True
         '
         'cmdHideActiveTray
         '
@@ -287,7 +287,7 @@ Partial Class frmTest
         Me.grpDrawing.Controls.Add(Me.Label4)
         Me.grpDrawing.Controls.Add(Me.lblDrawingRectangle)
         Me.grpDrawing.Controls.Add(Me.txtDrawRectangle)
-        Me.grpDrawing.Controls.Add(Me.Button1)
+        Me.grpDrawing.Controls.Add(Me.cmdDrawRectangle)
         Me.grpDrawing.Controls.Add(Me.lblDrawingPosition)
         Me.grpDrawing.Controls.Add(Me.txtDrawString)
         Me.grpDrawing.Controls.Add(Me.cmdDrawString)
@@ -326,14 +326,14 @@ Partial Class frmTest
         Me.txtDrawRectangle.TabIndex = 5
         Me.txtDrawRectangle.Text = "0,0,50,50"
         '
-        'Button1
+        'cmdDrawRectangle
         '
-        Me.Button1.Location = New System.Drawing.Point(6, 114)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(106, 23)
-        Me.Button1.TabIndex = 4
-        Me.Button1.Text = "DrawRectangle:"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.cmdDrawRectangle.Location = New System.Drawing.Point(6, 114)
+        Me.cmdDrawRectangle.Name = "cmdDrawRectangle"
+        Me.cmdDrawRectangle.Size = New System.Drawing.Size(106, 23)
+        Me.cmdDrawRectangle.TabIndex = 4
+        Me.cmdDrawRectangle.Text = "DrawRectangle:"
+        Me.cmdDrawRectangle.UseVisualStyleBackColor = True
         '
         'lblDrawingPosition
         '
@@ -426,7 +426,7 @@ Partial Class frmTest
     Friend WithEvents cmdDrawString As System.Windows.Forms.Button
     Friend WithEvents lblDrawingRectangle As System.Windows.Forms.Label
     Friend WithEvents txtDrawRectangle As System.Windows.Forms.TextBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cmdDrawRectangle As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents cmdClearTaskBar As System.Windows.Forms.Button
@@ -435,8 +435,8 @@ Partial Class frmTest
     Friend WithEvents cmdShowTray As System.Windows.Forms.Button
     Friend WithEvents cmdHideTrayClock As System.Windows.Forms.Button
     Friend WithEvents cmdShowTrayClock As System.Windows.Forms.Button
-    Friend WithEvents cmdHideBoth2 As System.Windows.Forms.Button
-    Friend WithEvents cmdShowBoth2 As System.Windows.Forms.Button
+    Friend WithEvents cmdHideQuickLaunchAndActiveTray As System.Windows.Forms.Button
+    Friend WithEvents cmdShowQuickLaunchAndActiveTray As System.Windows.Forms.Button
     Friend WithEvents cmdHideActiveTray As System.Windows.Forms.Button
     Friend WithEvents cmdShowActiveTray As System.Windows.Forms.Button
     Friend WithEvents cmdHideQuickLaunch As System.Windows.Forms.Button

@@ -38,7 +38,7 @@ Public Class frmTest
         g.Dispose()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub cmdDrawRectangle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDrawRectangle.Click
         Dim g As Graphics
         Dim coords() As String
         g = Taskbar.Drawing.Graphics(Taskbar.Drawing.tbHandles.Taskbar)
@@ -80,14 +80,11 @@ Public Class frmTest
         General.HideChild(General.childHandles.ActiveTray)
     End Sub
 
-    ''' <summary>
-    ''' This uses childHandles.QuickLaunchAndActiveTray, not the generalHandles.Both that cmdShowBoth uses.
-    ''' </summary>
-    Private Sub cmdShowBoth2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowBoth2.Click
+    Private Sub cmdShowQuickLaunchAndActiveTray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowQuickLaunchAndActiveTray.Click
         General.ShowChild(General.childHandles.QuickLaunchAndActiveTray)
     End Sub
 
-    Private Sub cmdHideBoth2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHideBoth2.Click
+    Private Sub cmdHideQuickLaunchAndActiveTray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHideQuickLaunchAndActiveTray.Click
         General.HideChild(General.childHandles.QuickLaunchAndActiveTray)
     End Sub
 
